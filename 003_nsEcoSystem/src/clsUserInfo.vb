@@ -1,0 +1,11 @@
+Public Class clsUserInfo
+    Inherits nsClient.clsUserInfo
+
+    Public Overrides Sub ndCaricaDr()
+        ' Reads the _users row whose id matches this user and keeps it as the current row.
+        Dim dr As DataRow = nsClient.modAvvio.db.fnExeDR("select * from _users where id=" & id)
+
+        Me.dr = dr
+    End Sub
+
+End Class

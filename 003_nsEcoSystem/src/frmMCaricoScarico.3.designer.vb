@@ -1,0 +1,4 @@
+Partial Class frmMCaricoScarico
+    Inherits nsEcoSystem.frmModelloMod
+
+End Class
