@@ -160,4 +160,21 @@ Partial Public Class frmMCaricoScarico
         End If
     End Sub
 
+    ''' <summary>
+    ''' Reads the stock of the CER without this record, then shows it with this record.
+    ''' </summary>
+    Private Sub CER_evDataValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CER.evDataValueChanged
+        totSenzaQuestoRecord = ndGiacenza(s.dati.record("cer"), s.dati.id)
+        fnMostraGiacenza()
+    End Sub
+
+    ''' <summary>
+    ''' The verified kg, else the kg, of this record: added for a load (tipoRecord 0), subtracted otherwise.
+    ''' </summary>
+    Private Sub fnMostraGiacenza()
+        Dim kg As Decimal = nvl(s.dati.record("quantitaKgVerificato"), nvl(s.dati.record("quantitaKg"), 0D))
+        If s.dati.record("tipoRecord") <> 0 Then kg = -kg
+        lblGiacenza.Text = (totSenzaQuestoRecord + kg).ToString & " Kg"
+    End Sub
+
 End Class

@@ -1,4 +1,0 @@
-Partial Class frmMCaricoScarico
-    Inherits nsEcoSystem.frmModelloMod
-
-End Class

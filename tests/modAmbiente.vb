@@ -1,0 +1,58 @@
+Imports System.IO
+Imports Xunit
+
+''' <summary>
+''' Shared by the test classes of collection "ambiente": starts the already built SQL Server stand-in on a
+''' fresh temporary database with the program's schema and data, and the nsServer host over it with
+''' assemblyCustom ZENLEVIO. The server is killed when the collection ends.
+''' </summary>
+Public Class clsAmbiente
+    Implements IDisposable
+
+    Public ReadOnly connectionString As String
+    Public ReadOnly db As ns.nsDB.clsSqlDb
+    Public ReadOnly RO As nsServer.clsServer
+    Private ReadOnly server As Process, fileDb As String
+
+    Public Sub New()
+        Dim radice = AppDomain.CurrentDomain.BaseDirectory
+        Do Until Directory.Exists(Path.Combine(radice, "stubs"))
+            radice = Path.GetDirectoryName(radice.TrimEnd(Path.DirectorySeparatorChar))
+        Loop
+        Dim libera As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        libera.Start()
+        Dim porta = CType(libera.LocalEndpoint, Net.IPEndPoint).Port
+        libera.Stop()
+        fileDb = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".db")
+        Dim cartellaDb = Path.Combine(radice, "003_nsEcoSystem", "db")
+        server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" --port {1} --db ""{2}"" --schema ""{3}"" --data ""{4}""",
+            Path.Combine(radice, "stubs", "SqlServer", "bin", "Debug", "net48", "SqlServer.exe"), porta, fileDb,
+            Path.Combine(cartellaDb, "schema.sql"), Path.Combine(cartellaDb, "dati.sql"))) With {.UseShellExecute = False})
+        connectionString = "Data Source=127.0.0.1," & porta & ";Initial Catalog=EcoSystem;User ID=sa;Password=x;Encrypt=False"
+        db = New ns.nsDB.clsSqlDb(connectionString)
+        ' The schema and data run before the server answers, so the first answered query sees the full database.
+        For tentativo = 1 To 100
+            Try
+                db.fnExeScalar("select count(*) from _users")
+                Exit For
+            Catch ex As Exception When tentativo < 100
+                Threading.Thread.Sleep(200)
+            End Try
+        Next
+        RO = New nsServer.clsServer(connectionString, "ZENLEVIO")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        server.Kill()
+        server.WaitForExit()
+        Data.SqlClient.SqlConnection.ClearAllPools()
+        For Each f In Directory.GetFiles(Path.GetDirectoryName(fileDb), Path.GetFileName(fileDb) & "*")
+            File.Delete(f)
+        Next
+    End Sub
+End Class
+
+<CollectionDefinition("ambiente")>
+Public Class clsCollezioneAmbiente
+    Implements ICollectionFixture(Of clsAmbiente)
+End Class
