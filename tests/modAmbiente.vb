@@ -1,5 +1,6 @@
 Imports System.IO
 Imports Xunit
+Imports System.Windows.Forms
 
 ''' <summary>
 ''' Shared by the test classes of collection "ambiente": starts the already built SQL Server stand-in on a
@@ -12,7 +13,7 @@ Public Class clsAmbiente
     Public ReadOnly connectionString As String
     Public ReadOnly db As ns.nsDB.clsSqlDb
     Public ReadOnly RO As nsServer.clsServer
-    Private ReadOnly server As Process, fileDb As String
+    Private ReadOnly server As Process, fileDb As String, porta As Integer
 
     Public Sub New()
         Dim radice = AppDomain.CurrentDomain.BaseDirectory
@@ -21,7 +22,7 @@ Public Class clsAmbiente
         Loop
         Dim libera As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
         libera.Start()
-        Dim porta = CType(libera.LocalEndpoint, Net.IPEndPoint).Port
+        porta = CType(libera.LocalEndpoint, Net.IPEndPoint).Port
         libera.Stop()
         fileDb = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".db")
         Dim cartellaDb = Path.Combine(radice, "003_nsEcoSystem", "db")
@@ -40,6 +41,56 @@ Public Class clsAmbiente
             End Try
         Next
         RO = New nsServer.clsServer(connectionString, "ZENLEVIO")
+    End Sub
+
+    ''' <summary>
+    ''' The program as its user starts it: nsEcoSystem.exe's own entry point on a UI thread of its own, with the
+    ''' settings pointed at this server, logged in as prg through the login dialog. Started once.
+    ''' </summary>
+    Public ReadOnly Property frm As nsEcoSystem.frmAvvio
+        Get
+            If mFrm Is Nothing Then
+                Dim config = New Uri(GetType(nsEcoSystem.frmAvvio).Assembly.CodeBase).LocalPath & ".config"
+                File.WriteAllText(config, Text.RegularExpressions.Regex.Replace(File.ReadAllText(config), "127\.0\.0\.1,\d+", "127.0.0.1," & porta))
+                Dim thUI As New Threading.Thread(Sub()
+                                                     fnRispondi(Of nsClient.frmLogin)(Sub(f)
+                                                                                          f.txtUsername.Text = "prg"
+                                                                                          f.txtPassword.Text = "prg"
+                                                                                          f.btnOk.PerformClick()
+                                                                                      End Sub)
+                                                     GetType(nsEcoSystem.frmAvvio).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+                                                 End Sub)
+                thUI.SetApartmentState(Threading.ApartmentState.STA)
+                thUI.IsBackground = True
+                thUI.Start()
+                Do Until mFrm IsNot Nothing AndAlso mFrm.Visible AndAlso mFrm.Enabled
+                    Threading.Thread.Sleep(100)
+                    mFrm = Application.OpenForms.OfType(Of nsEcoSystem.frmAvvio).FirstOrDefault
+                Loop
+            End If
+            Return mFrm
+        End Get
+    End Property
+    Private mFrm As nsEcoSystem.frmAvvio
+
+    ''' <summary>Runs azione on the program's UI thread and waits for it, modal dialogs included.</summary>
+    Public Sub fnSuUI(azione As Action)
+        frm.Invoke(azione)
+    End Sub
+
+    ''' <summary>
+    ''' On the UI thread, before the action that opens a modal form of type T: once it is shown, azione answers
+    ''' it as a user would.
+    ''' </summary>
+    Public Shared Sub fnRispondi(Of T As Form)(azione As Action(Of T))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.OfType(Of T).FirstOrDefault
+                                   If f Is Nothing OrElse Not f.Visible Then Exit Sub
+                                   timer.Dispose()
+                                   azione(f)
+                               End Sub
+        timer.Start()
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
