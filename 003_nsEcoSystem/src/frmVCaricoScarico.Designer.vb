@@ -81,7 +81,6 @@ Partial Class frmVCaricoScarico
         Me.mnu.btnStampa.Name = "btnStampa"
         Me.mnu.btnStampa.Size = New System.Drawing.Size(130, 36)
         Me.mnu.btnStampa.Text = "Stampa formulario"
-        Me.mnu.btnStampa.Visible = False
         Me.mnu.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
         Me.mnu.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnu.btnDocumenti, Me.mnu.btnHelp, Me.mnu.btnImporta, Me.mnu.btnNuovo, Me.mnu.btnModifica, Me.mnu.btnDuplica, Me.mnu.btnElimina, Me.mnu.btnStampa, Me.mnu.btnEsportaExcel, Me.mnu.btnSalvaImpostazioni, Me.btnAggiorna})
         Me.mnu.Location = New System.Drawing.Point(0, 0)

@@ -40,6 +40,17 @@ Partial Public Class frmVCaricoScarico
         app.frm.fnApriFormMod_Aggiungi("formulari", GetType(frmMCaricoScarico), hParameters, Me)
         dgv.fnRefresh()
     End Sub
+
+    ''' <summary>
+    ''' Prints the selected formulario into the formulario.docx template; with no row selected it says so.
+    ''' </summary>
+    Protected Overrides Sub fnMnuStampaClick()
+        If dgv.idSelezionato = 0 Then
+            app.msgBox("Selezionare il formulario da stampare", enMsgType.info, enMsgButton.ok)
+            Exit Sub
+        End If
+        app.doc.fnStampa(New clsStampaFormulario(dgv.idSelezionato), "formulario.docx")
+    End Sub
 #End Region
 
 #Region " Gestione eventi "
