@@ -116,48 +116,82 @@ Partial Public Class frmMCaricoScarico
         tabIndirizzi.SelectTab("trasportatore")
     End Sub
 
-    Private Sub id_Aziende__Pro_evIcoSfogliaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles id_Aziende__Pro.evIcoSfogliaClick
-        Dim id As Long = app.frm.fnApriFormVista_Ricerca(GetType(frmVAziende), Nothing, Me)
+    Private Sub id_Aziende_evIcoSfogliaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles id_Aziende__Pro.evIcoSfogliaClick, id_Aziende__Des.evIcoSfogliaClick, id_Aziende__Int.evIcoSfogliaClick, id_Aziende__Tra.evIcoSfogliaClick
+        fnScegliAzienda(Me, sender)
+    End Sub
 
-        ' A result of 0 or less means no company was chosen, and every producer field is left as
-        ' it was.
+    ''' <summary>
+    ''' A company from frmVAziende, then one of its sites from frmVAziende_Sedi, into the fields of
+    ''' the company field's prefix (id_Aziende__Pro: pro, __Des: des, __Int: int, __Tra: tra).
+    ''' </summary>
+    Friend Shared Sub fnScegliAzienda(ByVal f As frmModelloMod, ByVal ctl As nsControls.ndTextBox)
+        Dim id As Long = app.frm.fnApriFormVista_Ricerca(GetType(frmVAziende), Nothing, f)
+
+        ' A result of 0 or less means no company was chosen, and every field of the prefix is left
+        ' as it was.
         If id > 0 Then
+            Dim prefisso As String = ctl.Name.Substring(12).ToLower
             Dim dr1 As DataRow = db.fnExeDR("select * from aziende where id=" & id)
-            id_Aziende__Pro.setDataValue(id)
-            proRagioneSociale.setDataValue(dr1("ragioneSociale"))
-            proCodiceFiscale.setDataValue(dr1("codiceFiscale"))
-            proAutAlbo.setDataValue(dr1("autAlbo"))
-            proAutAlboData.setDataValue(dr1("autAlboData"))
+            ctl.setDataValue(id)
+            For Each nome In {"RagioneSociale", "CodiceFiscale", "AutAlbo", "AutAlboData"}
+                fnCampo(f, prefisso & nome).setDataValue(dr1(nome))
+            Next
 
             Dim filtro As clsFilter = New clsFilter(enFilterType.Equal, "id_Padre", id)
             ' Only the chosen company's sites are offered, because the filter is id_Padre =
             ' company id.
-            Dim id_sede As Long = app.frm.fnApriFormVista_Ricerca(GetType(frmVAziende_Sedi), id, filtro, Me)
+            Dim id_sede As Long = app.frm.fnApriFormVista_Ricerca(GetType(frmVAziende_Sedi), id, filtro, f)
 
             Dim dr2 As DataRow = db.fnExeDR("select * from aziende_sedi where id=" & id_sede)
 
             ' No site row came back, so the address fields are blanked. Otherwise the previous
             ' company's address would stay next to the new company.
-            If IsNothing(dr2) Then
-
-                proIndirizzo.setDataValue("")
-                proNCivico.setDataValue("")
-                proCAP.setDataValue("")
-                proComune.setDataValue("")
-                proProvincia.setDataValue("")
-                proIstatComune.setDataValue("")
-                proIstatProvincia.setDataValue("")
-            Else
-                proIndirizzo.setDataValue(dr2("indirizzo"))
-                proNCivico.setDataValue(dr2("nCivico"))
-                proCAP.setDataValue(dr2("CAP"))
-                proComune.setDataValue(dr2("comune"))
-                proProvincia.setDataValue(dr2("provincia"))
-                proIstatComune.setDataValue(dr2("istatComune"))
-                proIstatProvincia.setDataValue(dr2("istatProvincia"))
-            End If
-
+            For Each nome In {"Indirizzo", "NCivico", "CAP", "Comune", "Provincia", "IstatComune", "IstatProvincia"}
+                fnCampo(f, prefisso & nome).setDataValue(If(IsNothing(dr2), "", dr2(nome)))
+            Next
         End If
+    End Sub
+
+    Private Shared Function fnCampo(ByVal f As frmModelloMod, ByVal nome As String) As nsControls.ndTextBox
+        Return f.Controls.Find(nome, True)(0)
+    End Function
+
+    ''' <summary>
+    ''' A municipality from frmVComuni into the CAP's prefix fields, its frazione as the address.
+    ''' </summary>
+    Private Sub CAP_evIcoSfogliaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles proCAP.evIcoSfogliaClick, desCAP.evIcoSfogliaClick, intCAP.evIcoSfogliaClick, traCAP.evIcoSfogliaClick
+        Dim result As Long = app.frm.fnApriFormVista_Ricerca(GetType(frmVComuni), Nothing, Me)
+        If result > 0 Then
+            Dim prefisso As String = sender.Name.Substring(0, 3)
+            Dim r As DataRow = l.comuni.fnFind("id", result.ToString, Nothing)(0)
+            For Each nome In {"CAP", "Comune", "Provincia", "IstatComune", "IstatProvincia"}
+                fnCampo(Me, prefisso & nome).setDataValue(r(nome))
+            Next
+            fnCampo(Me, prefisso & "Indirizzo").setDataValue(r("frazione"))
+        End If
+    End Sub
+
+    Private Sub CER_evIcoSfogliaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CER.evIcoSfogliaClick
+        fnScegliCER(Me)
+    End Sub
+
+    ''' <summary>
+    ''' A CER from frmVCER into CER and descrizioneCER; the stock label follows through CER's change.
+    ''' </summary>
+    Friend Shared Sub fnScegliCER(ByVal f As frmModelloMod)
+        Dim id As Long = app.frm.fnApriFormVista_Ricerca(GetType(frmVCER), Nothing, f)
+        If id > 0 Then
+            Dim r As DataRow = l.cer.fnFind("id", id.ToString, Nothing)(0)
+            fnCampo(f, "CER").setDataValue(r("cer"))
+            fnCampo(f, "descrizioneCER").setDataValue(r("descrizione"))
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The stock label follows the quantities without a new query.
+    ''' </summary>
+    Private Sub quantitaKg_evDataValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles quantitaKg.evDataValueChanged, quantitaKgVerificato.evDataValueChanged
+        fnMostraGiacenza()
     End Sub
 
     ''' <summary>

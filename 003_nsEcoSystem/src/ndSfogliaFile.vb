@@ -73,7 +73,7 @@ Public Class ndSfogliaFile
   End Property
 
   Private Sub modello_evIcoSfogliaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ndNomeFile.evIcoSfogliaClick
-
+    If dlgFile.ShowDialog() = DialogResult.OK Then ndNomeFile.setDataValue(dlgFile.FileName)
   End Sub
 
   Private Sub btnApriModello_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnApri.Click
