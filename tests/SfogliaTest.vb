@@ -94,7 +94,7 @@ Public Class SfogliaTest
                        f.Controls.Find("quantitaKgVerificato", True)(0).Text = "10"
                        giacenze.Add(lbl.Text)
                    End Sub)
-        Dim stock = CDec(a.db.fnExeScalar("select coalesce(sum((case tipoRecord when 0 then 1 else -1 end) * coalesce(quantitaKgVerificato, quantitaKg)), 0) from vRegistroCS where cer='200307'"))
+        Dim stock = fnGiacenza(a.db, "200307")
         Assert.Equal(New Object() {"200307", "rifiuti ingombranti"}, cer)
         Assert.True(invariato)
         Assert.Equal({stock.ToString & " Kg", (stock + 12.5D).ToString & " Kg", (stock + 10D).ToString & " Kg"}, giacenze)
@@ -119,17 +119,31 @@ Public Class SfogliaTest
 
     ''' <summary>The next file dialog: the path typed as the file name, then Open.</summary>
     Private Shared Sub fnRispondiFile(percorso As String)
+        fnRispondiNome("DialogForm", Sub(f)
+                                         Dim controlli = fnControlli(f)
+                                         controlli.First(Function(x) x.GetType Is GetType(ComboBox) AndAlso x.Text = "").Text = percorso
+                                         CType(controlli.First(Function(x) TypeOf x Is Button AndAlso x.Text = "Open"), Button).PerformClick()
+                                     End Sub)
+    End Sub
+
+    ''' <summary>As clsAmbiente.fnRispondi, for a modal form of Mono's own whose type is not public (file dialog, message box).</summary>
+    Public Shared Sub fnRispondiNome(nomeTipo As String, azione As Action(Of Form))
         Dim timer As New Timer With {.Interval = 100}
         AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.GetType.Name = "DialogForm")
+                                   Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.DialogResult = DialogResult.None AndAlso x.GetType.Name = nomeTipo)
                                    If f Is Nothing Then Exit Sub
                                    timer.Dispose()
-                                   Dim controlli = fnControlli(f)
-                                   controlli.First(Function(x) x.GetType Is GetType(ComboBox) AndAlso x.Text = "").Text = percorso
-                                   CType(controlli.First(Function(x) TypeOf x Is Button AndAlso x.Text = "Open"), Button).PerformClick()
+                                   azione(f)
                                End Sub
         timer.Start()
     End Sub
+
+    ''' <summary>The stock of cer as the register has it (loads in, the rest out, the verified kg first).</summary>
+    Public Shared Function fnGiacenza(db As ns.nsDB.clsSqlDb, cer As String) As Decimal
+        Dim cmd As New SqlClient.SqlCommand("select coalesce(sum((case tipoRecord when 0 then 1 else -1 end) * coalesce(quantitaKgVerificato, quantitaKg)), 0) from vRegistroCS where cer=@cer")
+        cmd.Parameters.AddWithValue("@cer", cer)
+        Return CDec(db.fnExeScalar(cmd))
+    End Function
 
     Private Shared Function fnControlli(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(x) {x}.Concat(fnControlli(x)))

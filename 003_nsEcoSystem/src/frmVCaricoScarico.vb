@@ -20,8 +20,8 @@ Partial Public Class frmVCaricoScarico
     End Sub
 
     ''' <summary>
-    ''' Asks for carico or scarico and opens frmMCaricoScarico on a new record of that tipoRecord;
-    ''' annulla opens nothing.
+    ''' Asks for carico, recupero or scarico and opens frmMCaricoScarico (frmMRecupero for a
+    ''' recupero) on a new record of that tipoRecord; annulla opens nothing.
     ''' </summary>
     Protected Overrides Sub fnMnuNuovoClick()
         Dim f As New frmScegliCaricoScarico
@@ -31,15 +31,25 @@ Partial Public Class frmVCaricoScarico
         Select Case f.ndScelta
             Case frmScegliCaricoScarico.enScelta.carico
                 hParameters.Add("tipoRecord", 0)
+            Case frmScegliCaricoScarico.enScelta.recupero
+                hParameters.Add("tipoRecord", 1)
             Case frmScegliCaricoScarico.enScelta.scarico
                 hParameters.Add("tipoRecord", 2)
             Case Else
                 Exit Sub
         End Select
 
-        app.frm.fnApriFormMod_Aggiungi("formulari", GetType(frmMCaricoScarico), hParameters, Me)
+        app.frm.fnApriFormMod_Aggiungi("formulari", If(hParameters("tipoRecord") = 1, GetType(frmMRecupero), GetType(frmMCaricoScarico)), hParameters, Me)
         dgv.fnRefresh()
     End Sub
+
+    ''' <summary>
+    ''' Modifica and Duplica open a recupero (tipoRecord 1) in frmMRecupero.
+    ''' </summary>
+    Protected Overrides Function fnFrmModType(ByVal dr As DataRow) As Type
+        If dr("tipoRecord") = 1 Then Return GetType(frmMRecupero)
+        Return frmModType
+    End Function
 #End Region
 
 #Region " Gestione eventi "

@@ -68,7 +68,7 @@ Namespace nsClient
 
         Private Sub fnMnuModificaClick()
             If dgv.drSelezionata Is Nothing Then Return
-            app.frm.fnApriFormMod_Modifica(ndNomeTabella, dgv.idSelezionato, frmModType, , Nothing, Me)
+            app.frm.fnApriFormMod_Modifica(ndNomeTabella, dgv.idSelezionato, fnFrmModType(dgv.drSelezionata), , Nothing, Me)
             dgv.fnRefresh()
         End Sub
 
@@ -80,9 +80,14 @@ Namespace nsClient
             For Each c As DataColumn In dr.Table.Columns
                 If Not c.ColumnName.Equals("id", StringComparison.OrdinalIgnoreCase) Then parametri(c.ColumnName) = dr(c)
             Next
-            app.frm.fnApriFormMod_Aggiungi(ndNomeTabella, frmModType, parametri, Me)
+            app.frm.fnApriFormMod_Aggiungi(ndNomeTabella, fnFrmModType(dr), parametri, Me)
             dgv.fnRefresh()
         End Sub
+
+        ''' <summary>La form di modifica che Modifica e Duplica aprono per la riga dr: frmModType.</summary>
+        Protected Overridable Function fnFrmModType(dr As DataRow) As Type
+            Return frmModType
+        End Function
 
         ''' <summary>Chiede conferma, elimina il record corrente con i hook del server e ne mostra gli errori.</summary>
         Protected Overridable Sub fnMnuEliminaClick()
