@@ -235,6 +235,11 @@ Public Class LavoroTest
 
     ''' <summary>The register rows of the previous year for two CER codes of their own, and one of this year.</summary>
     Private Sub fnRigheMud(cerR As String, cerD As String)
+        ' The declaration covers the whole previous year: rows other tests left there go first.
+        Dim cmd As New SqlClient.SqlCommand("delete from formulari where dataRegistrazione>=@i and dataRegistrazione<@f; delete from formulari_recuperi where dataRegistrazione__R>=@i and dataRegistrazione__R<@f")
+        cmd.Parameters.AddWithValue("@i", New Date(anno, 1, 1))
+        cmd.Parameters.AddWithValue("@f", New Date(anno + 1, 1, 1))
+        a.db.fnExeScalar(cmd)
         Dim fnData = Function(mese As Integer) New Date(anno, mese, 1)
         Dim fnCarico = Function(mese As Integer, cer As String, idPro As Long, ragSoc As String, kg As Decimal, verificato As Object, statoFisico As Integer, codice As String) fnRiga("formulari", New Dictionary(Of String, Object) From {
             {"tipoRecord", 0}, {"dataRegistrazione", fnData(mese)}, {"cer", cer}, {"quantitaKg", kg}, {"quantitaKgVerificato", verificato},
