@@ -24,6 +24,8 @@ Public Class clsAmbiente
         libera.Start()
         porta = CType(libera.LocalEndpoint, Net.IPEndPoint).Port
         libera.Stop()
+        ' Mono's file dialogs open on the desktop folder and stop on a message when it is missing.
+        Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Desktop"))
         fileDb = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".db")
         Dim cartellaDb = Path.Combine(radice, "003_nsEcoSystem", "db")
         server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" --port {1} --db ""{2}"" --schema ""{3}"" --data ""{4}""",
@@ -94,6 +96,8 @@ Public Class clsAmbiente
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' The program ends as when its user closes it, so its forms are disposed on their own thread.
+        If mFrm IsNot Nothing Then mFrm.Invoke(Sub() Application.Exit())
         server.Kill()
         server.WaitForExit()
         Data.SqlClient.SqlConnection.ClearAllPools()
