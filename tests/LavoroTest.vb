@@ -12,18 +12,6 @@ Public Class LavoroTest
         Me.a = a
     End Sub
 
-    ''' <summary>Like clsAmbiente.fnRispondi, for a form whose class the test cannot name (message box, file dialog).</summary>
-    Private Shared Sub fnRispondiForm(nomeTipo As String, azione As Action(Of Form))
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.GetType.Name = nomeTipo AndAlso x.Visible AndAlso x.DialogResult = DialogResult.None)
-                                   If f Is Nothing Then Exit Sub
-                                   timer.Dispose()
-                                   azione(f)
-                               End Sub
-        timer.Start()
-    End Sub
-
     Private Shared Function fnCampo(f As Form, nome As String) As Control
         Return f.Controls.Find(nome, True)(0)
     End Function
@@ -97,7 +85,7 @@ Public Class LavoroTest
                      conteggi.Add(fnCampo(f, "lblNAziende").Text)
 
                      fnSeleziona(v, CLng(fnValore("select max(id) from aziende where ragioneSociale=@p0", nome)))
-                     fnRispondiForm("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.Yes)
+                     clsAmbiente.fnRispondiNome("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.Yes)
                      fnMenu(f).btnElimina.PerformClick()
                      conteggi.Add(fnCampo(f, "lblNAziende").Text)
                      f.Close()
@@ -188,9 +176,9 @@ Public Class LavoroTest
                      For Each n In {nFormulario, nFormulario & "D"}
                          f.dgv.fnRefresh()
                          fnSeleziona(v, fnId(n))
-                         fnRispondiForm("MessageBoxForm", Sub(m)
+                         clsAmbiente.fnRispondiNome("MessageBoxForm", Sub(m)
                                                               messaggi += 1
-                                                              If n = nFormulario Then fnRispondiForm("MessageBoxForm", Sub(m2)
+                                                              If n = nFormulario Then clsAmbiente.fnRispondiNome("MessageBoxForm", Sub(m2)
                                                                                                                              messaggi += 1
                                                                                                                              m2.DialogResult = DialogResult.OK
                                                                                                                          End Sub)
@@ -306,7 +294,7 @@ Public Class LavoroTest
         Dim file = IO.Path.Combine(IO.Path.GetTempPath, Guid.NewGuid.ToString("N") & ".txt")
         a.fnSuUI(Sub()
                      ' Mono's save dialog, answered as a user: the name typed in "File name:", then Save.
-                     fnRispondiForm("DialogForm", Sub(s)
+                     clsAmbiente.fnRispondiNome("DialogForm", Sub(s)
                                                       Dim etichetta = s.Controls.OfType(Of Label).First(Function(l) l.Text = "File name:")
                                                       s.Controls.OfType(Of ComboBox).First(Function(c) c.Top = etichetta.Top).Text = file
                                                       s.AcceptButton.PerformClick()

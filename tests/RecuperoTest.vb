@@ -123,10 +123,10 @@ Public Class RecuperoTest
                      a.db.fnExeScalar(cmd)
                      CType(v, nsClient.frmModelloVista).dgv.fnRefresh()
                      fnSeleziona(v, id)
-                     SfogliaTest.fnRispondiNome("MessageBoxForm", Sub(conferma)
+                     clsAmbiente.fnRispondiNome("MessageBoxForm", Sub(conferma)
                                                                       risposte += 1
                                                                       conferma.DialogResult = DialogResult.Yes
-                                                                      SfogliaTest.fnRispondiNome("MessageBoxForm", Sub(errore)
+                                                                      clsAmbiente.fnRispondiNome("MessageBoxForm", Sub(errore)
                                                                                                                        risposte += 1
                                                                                                                        errore.DialogResult = DialogResult.OK
                                                                                                                    End Sub)

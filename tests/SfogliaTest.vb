@@ -119,23 +119,11 @@ Public Class SfogliaTest
 
     ''' <summary>The next file dialog: the path typed as the file name, then Open.</summary>
     Private Shared Sub fnRispondiFile(percorso As String)
-        fnRispondiNome("DialogForm", Sub(f)
+        clsAmbiente.fnRispondiNome("DialogForm", Sub(f)
                                          Dim controlli = fnControlli(f)
                                          controlli.First(Function(x) x.GetType Is GetType(ComboBox) AndAlso x.Text = "").Text = percorso
                                          CType(controlli.First(Function(x) TypeOf x Is Button AndAlso x.Text = "Open"), Button).PerformClick()
                                      End Sub)
-    End Sub
-
-    ''' <summary>As clsAmbiente.fnRispondi, for a modal form of Mono's own whose type is not public (file dialog, message box).</summary>
-    Public Shared Sub fnRispondiNome(nomeTipo As String, azione As Action(Of Form))
-        Dim timer As New Timer With {.Interval = 100}
-        AddHandler timer.Tick, Sub()
-                                   Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.DialogResult = DialogResult.None AndAlso x.GetType.Name = nomeTipo)
-                                   If f Is Nothing Then Exit Sub
-                                   timer.Dispose()
-                                   azione(f)
-                               End Sub
-        timer.Start()
     End Sub
 
     ''' <summary>The stock of cer as the register has it (loads in, the rest out, the verified kg first).</summary>

@@ -95,6 +95,18 @@ Public Class clsAmbiente
         timer.Start()
     End Sub
 
+    ''' <summary>The same for Mono's own modal forms (MessageBoxForm, the file dialogs' DialogForm), found by type name.</summary>
+    Public Shared Sub fnRispondiNome(nomeTipo As String, azione As Action(Of Form))
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick, Sub()
+                                   Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(x) x.Visible AndAlso x.DialogResult = DialogResult.None AndAlso x.GetType.Name = nomeTipo)
+                                   If f Is Nothing Then Exit Sub
+                                   timer.Dispose()
+                                   azione(f)
+                               End Sub
+        timer.Start()
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
         ' The program ends as when its user closes it, so its forms are disposed on their own thread.
         If mFrm IsNot Nothing Then mFrm.Invoke(Sub() Application.Exit())
