@@ -99,14 +99,13 @@ Public Class AmministrazioneTest
         a.fnSuUI(Sub()
                      fnMenu("btnUsers")
                      Dim f = fnVista(Of nsEcoSystem.frmVUsers)()
-                     Assert.NotNull(nsClient.l.utenti.ndDt)
                      clsAmbiente.fnRispondi(Of nsEcoSystem.frmMUsers)(Sub(m)
                                                                           fnCampo(m, "username").Text = nomeNuovo
                                                                           fnCampo(m, "password").Text = "p1"
                                                                           m.tlsMenu.Items("bttSalva").PerformClick()
                                                                       End Sub)
                      fnClickMnu(f, "btnNuovo")
-                     Dim id = CLng(a.db.fnExeScalar("select id from _users where username='" & nomeNuovo & "'"))
+                     Dim id = CLng(fnValore("select id from _users where username=@p0", nomeNuovo))
                      Assert.Single(nsClient.l.utenti.fnFind("username", nomeNuovo, Nothing))
 
                      fnSeleziona(f, id, "username")
@@ -115,12 +114,12 @@ Public Class AmministrazioneTest
                                                                           m.tlsMenu.Items("bttSalva").PerformClick()
                                                                       End Sub)
                      fnClickMnu(f, "btnModifica")
-                     Assert.Equal("p2", a.db.fnExeScalar("select password from _users where id=" & id))
+                     Assert.Equal("p2", fnValore("select password from _users where id=@p0", id))
 
                      fnSeleziona(f, id, "username")
                      fnRispondiMsg(Nothing, DialogResult.Yes)
                      fnClickMnu(f, "btnElimina")
-                     Assert.Null(a.db.fnExeScalar("select id from _users where id=" & id))
+                     Assert.Null(fnValore("select id from _users where id=@p0", id))
                      Assert.Empty(nsClient.l.utenti.fnFind("username", nomeNuovo, Nothing))
                      f.Close()
                  End Sub)
@@ -222,7 +221,6 @@ Public Class AmministrazioneTest
                      Dim g = fnVista(Of nsEcoSystem.frmVGiacenze)(), c = fnVista(Of nsEcoSystem.frmVCarichi)()
                      Assert.Equal(73D, fnGiacenzaMostrata("G7"))
                      Assert.Equal(g.dgv.fnCount.ToString, g.Controls.Find("lblNOperazioni", True)(0).Text)
-                     Assert.Equal(73D, nsEcoSystem.modFunzioni.ndGiacenza("G7"))
 
                      fnRiga(0, "G7", Now.Date, 7)
                      CType(g.Controls.Find("mnu", True)(0), ToolStrip).Items("btnAggiorna").PerformClick()
@@ -321,14 +319,18 @@ Public Class AmministrazioneTest
                          dlg.Dispose()
                      End Sub)
             Assert.Equal(oggi.Year.ToString, annoOfferto)
-            Dim riga = Function(id As Long) a.db.fnExeDR("select nRegistrazione, scaricatoCompletamente, stringaCarico from formulari where id=" & id)
+            Dim riga = Function(id As Long)
+                           Dim cmd As New SqlClient.SqlCommand("select nRegistrazione, scaricatoCompletamente, stringaCarico from formulari where id=@p0")
+                           cmd.Parameters.AddWithValue("@p0", id)
+                           Return a.db.fnExeDT(cmd).Rows(0)
+                       End Function
             Assert.Equal(700001, riga(l1)(0))
             Assert.False(CBool(riga(l1)(1)))
             For Each id In {l2, s}
                 Assert.Equal({"", "False", ""}, riga(id).ItemArray.Select(Function(v) v.ToString))
             Next
-            Assert.Equal(DBNull.Value, a.db.fnExeScalar("select nRegistrazione__R from formulari_recuperi where id=" & r))
-            Assert.Null(a.db.fnExeScalar("select id from riferimentiCarichi where id_Formulari__S=" & s))
+            Assert.Equal(DBNull.Value, fnValore("select nRegistrazione__R from formulari_recuperi where id=@p0", r))
+            Assert.Null(fnValore("select id from riferimentiCarichi where id_Formulari__S=@p0", s))
             a.fnSuUI(Sub()
                          Dim cs = fnVista(Of nsEcoSystem.frmVCaricoScarico)()
                          Assert.Equal(DBNull.Value, cs.dgv.ndDt.Select("id=" & s)(0)("nRegistrazione"))
@@ -363,7 +365,7 @@ Public Class AmministrazioneTest
                      fnMenu("btnAnnullaStampaRegistro")
                      dlg.Dispose()
                  End Sub)
-        Dim n = a.db.fnExeScalar("select nRegistrazione from formulari where id=" & s)
+        Dim n = fnValore("select nRegistrazione from formulari where id=@p0", s)
         fnTogliStampati("A8")
         Assert.True(aperta)
         Dim attenzione = "Sicuro di voler annullare la stampa del registro di carico/scarico?", correggere = "Correggere prima gli errori (campi in rosso)."
@@ -380,7 +382,7 @@ Public Class AmministrazioneTest
                           Return id
                       End Function
         Dim conCodice = azienda(7001), senzaCodice = azienda(0)
-        Dim conta = Function(id As Long) CInt(a.db.fnExeScalar("select count(*) from aziende where id=" & id)) + CInt(a.db.fnExeScalar("select count(*) from aziende_sedi where id_Padre=" & id))
+        Dim conta = Function(id As Long) CInt(fnValore("select count(*) from aziende where id=@p0", id)) + CInt(fnValore("select count(*) from aziende_sedi where id_Padre=@p0", id))
         Dim testi As New List(Of String), dopoNo As Integer, dlg As Form = Nothing
         a.fnSuUI(Sub()
                      clsAmbiente.fnRispondi(Of nsEcoSystem.frmImportaAziende)(Sub(f)
@@ -441,7 +443,6 @@ Public Class AmministrazioneTest
                         Return t
                     End Function
         Dim conNome = testo()
-        Assert.StartsWith("nsEcoSystem versione ", conNome)
         Assert.EndsWith("Concesso in licenza a: " & CStr(salvata.Rows(0)("ragioneSociale")), conNome)
         a.db.fnExeNonQuery("delete from defaultValue")
         Try

@@ -60,13 +60,13 @@ Public Class LavoroTest
                                                                 fnCampo(m, "codice").Text = "901"
                                                                 fnCampo(m, "ragioneSociale").Text = nome
                                                                 fnCampo(m, "codiceFiscale").Text = "RSSMRA80A01H612X"
-                                                                Dim sedi = m.s.dati.lstTabelleMolti("aziende_sedi").dt
-                                                                For Each via In {"Via Roma", "Via Verdi"}
-                                                                    Dim r = sedi.NewRow
-                                                                    r("indirizzo") = via
-                                                                    r("comune") = "Rovereto"
-                                                                    sedi.Rows.Add(r)
-                                                                Next
+                                                                CType(fnCampo(m, "tabAzienda"), TabControl).SelectTab("sedi")
+                                                                Dim sedi = CType(fnCampo(m, "aziende_sedi"), DataGridView)
+                                                                RecuperoTest.fnScriviRighe(sedi, {"indirizzo", "comune"}, {New Object() {"Via Tolta", "Rovereto"}, New Object() {"Via Roma", "Rovereto"}, New Object() {"Via Verdi", "Rovereto"}})
+                                                                ' The first row deleted as a user does: its row header, then the Delete key.
+                                                                sedi.ClearSelection()
+                                                                sedi.Rows(0).Selected = True
+                                                                GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(sedi, {New KeyEventArgs(Keys.Delete)})
                                                                 m.tlsMenu.Items("bttSalva").PerformClick()
                                                             End Sub)
                      fnMenu(f).btnNuovo.PerformClick()
@@ -83,6 +83,7 @@ Public Class LavoroTest
                      clsAmbiente.fnRispondi(Of frmMAziende)(Sub(m) m.tlsMenu.Items("bttSalva").PerformClick())
                      fnMenu(f).btnDuplica.PerformClick()
                      conteggi.Add(fnCampo(f, "lblNAziende").Text)
+                     conteggi.Add(fnValore("select count(*) from aziende_sedi where id_Padre=(select max(id) from aziende where ragioneSociale=@p0)", nome).ToString)
 
                      fnSeleziona(v, CLng(fnValore("select max(id) from aziende where ragioneSociale=@p0", nome)))
                      clsAmbiente.fnRispondiNome("MessageBoxForm", Sub(m) m.DialogResult = DialogResult.Yes)
@@ -105,10 +106,11 @@ Public Class LavoroTest
                      idSede = nsClient.modAvvio.app.frm.fnApriFormVista_Ricerca(GetType(frmVAziende_Sedi), idAzienda,
                                  New ns.clsFilter(ns.ndEnum.enFilterType.Equal, "id_Padre", idAzienda), a.frm)
                  End Sub)
-        Assert.Equal({"0", "1", "2", "1"}, conteggi)
+        Assert.Equal({"0", "1", "2", "2", "1"}, conteggi)
         Dim id = fnId()
         Assert.Equal("01234567890", fnValore("select partitaIVA from aziende where id=@p0", id))
         Assert.Equal(2, CInt(fnValore("select count(*) from aziende_sedi where id_Padre=@p0", id)))
+        Assert.Equal(2, CInt(fnValore("select count(*) from aziende_sedi where indirizzo<>'Via Tolta' and comune='Rovereto' and id_Padre=@p0", id)))
         Assert.Equal("sedi", schedaSedi)
         Assert.Equal(2, nSedi)
         Assert.Equal(id, CLng(fnValore("select id_Padre from aziende_sedi where id=@p0", idSede)))
@@ -118,7 +120,7 @@ Public Class LavoroTest
     Public Sub carico_scarico_nuovo_modifica_duplica_elimina()
         Dim nFormulario = "CS" & Guid.NewGuid.ToString("N").Substring(0, 8)
         Dim idAzienda = fnRiga("aziende", New Dictionary(Of String, Object) From {{"ragioneSociale", "PRODUTTORE " & nFormulario}})
-        Dim titoli As New List(Of String), tipi As New List(Of Object), errore As String = Nothing, messaggi As Integer
+        Dim titoli As New List(Of String), tipi As New List(Of Object), errore As String = Nothing, messaggi As Integer, copia As Object() = Nothing
         Dim fnId = Function(n As String) CLng(fnValore("select id from formulari where nFormulario=@p0", n))
         a.fnSuUI(Sub()
                      nsClient.modAvvio.l.aziende.fnClear()
@@ -159,17 +161,15 @@ Public Class LavoroTest
                                                                   End Sub)
                      fnMenu(f).btnModifica.PerformClick()
 
-                     ' The copy keeps the list's columns: the form number, which the checks refuse until it is changed;
-                     ' producer and state of matter, not in the list, are chosen again.
+                     ' The copy is the whole record: the form number too, which the checks refuse until it is changed.
                      fnSeleziona(v, fnId(nFormulario))
                      clsAmbiente.fnRispondi(Of frmMCaricoScarico)(Sub(m)
-                                                                      CType(fnCampo(m, "statoFisico"), nsControls.ndComboBox).setDataValue(2)
-                                                                      CType(fnCampo(m, "id_Aziende__Pro"), nsControls.ndTextBox).setDataValue(idAzienda)
                                                                       errore = m.fnSalva().lstErrori.First(Function(x) x.campo = "nFormulario").messaggio
                                                                       fnCampo(m, "nFormulario").Text = nFormulario & "D"
                                                                       m.tlsMenu.Items("bttSalva").PerformClick()
                                                                   End Sub)
                      fnMenu(f).btnDuplica.PerformClick()
+                     copia = {fnValore("select id_Aziende__Pro from formulari where nFormulario=@p0", nFormulario & "D"), fnValore("select statoFisico from formulari where nFormulario=@p0", nFormulario & "D")}
 
                      ' A printed load is kept (its message shown); the unprinted copy goes.
                      fnValore("update formulari set nRegistrazione=1, dataRegistrazione=@p1 where id=@p0", fnId(nFormulario), Now.Date.AddDays(-10))
@@ -192,6 +192,7 @@ Public Class LavoroTest
         Assert.Equal({0, 2}, tipi.Select(Function(t) CInt(t)))
         Assert.Equal(120D, CDec(fnValore("select quantitaKg from formulari where nFormulario=@p0", nFormulario)))
         Assert.Equal("è già stato registrato un altro formulario con questo numero", errore)
+        Assert.Equal({idAzienda, 2L}, copia.Select(Function(x) CLng(x)))
         Assert.Equal(3, messaggi)
         Assert.Equal(1, CInt(fnValore("select count(*) from formulari where nFormulario like @p0", nFormulario & "%")))
     End Sub
@@ -221,7 +222,7 @@ Public Class LavoroTest
         Assert.All(etichette, Sub(t) Assert.EndsWith(" Kg", t))
     End Sub
 
-    ''' <summary>The register rows of the previous year for two CER codes of their own, and one of this year.</summary>
+    ''' <summary>The register rows and a stock correction of the previous year for two CER codes of their own, and a row and a correction of this year.</summary>
     Private Sub fnRigheMud(cerR As String, cerD As String)
         ' The declaration covers the whole previous year: rows other tests left there go first.
         Dim cmd As New SqlClient.SqlCommand("delete from formulari where dataRegistrazione>=@i and dataRegistrazione<@f; delete from formulari_recuperi where dataRegistrazione__R>=@i and dataRegistrazione__R<@f")
@@ -243,6 +244,8 @@ Public Class LavoroTest
         fnRiga("formulari_recuperi", New Dictionary(Of String, Object) From {{"id_Padre", primo}, {"cer__R", cerR}, {"dataRegistrazione__R", fnData(7)}, {"quantitaKg__R", 20D}})
         fnCarico(8, cerD, 9002, "Secondo", 40, DBNull.Value, 1, "D15")
         fnRiga("formulari", New Dictionary(Of String, Object) From {{"tipoRecord", 0}, {"dataRegistrazione", New Date(anno + 1, 1, 1)}, {"cer", cerR}, {"quantitaKg", 999D}})
+        fnRiga("correzioniGiacenze", New Dictionary(Of String, Object) From {{"data", fnData(9)}, {"cer", cerR}, {"quantitaKg", -8D}})
+        fnRiga("correzioniGiacenze", New Dictionary(Of String, Object) From {{"data", New Date(anno + 1, 1, 1)}, {"cer", cerR}, {"quantitaKg", 500D}})
     End Sub
 
     ''' <summary>The values of the fields of a MUD record as text, quantities without trailing zeros.</summary>
@@ -282,8 +285,9 @@ Public Class LavoroTest
         Assert.Equal({"RT|1|CF9001|PRIMO NUOVO NOME|148", "RT|2|CF9002|SECONDO|30", "DR|1|CF9003|DESTINATARIO|70"},
                      fnDelCer("BB", "990701").Select(Function(r) String.Join("|", fnV(r, "TipoAllegato", "nAllegato", "CodiceFiscale", "RagioneSociale", "Quantita"))))
         Assert.All(fnDelCer("BB", "990701"), Sub(r) Assert.Equal(ba("nSchedaRif").Valore, r("nSchedaRIF").Valore))
+        ' Stock on the year's last day: 100 + 48 + 30 + 20 recovered - 70 - 8 corrected; this year's rows left out.
         Dim be = fnDelCer("BE", "990701").Single
-        Assert.Equal({"48", "130", "0", "1", "1"}, fnV(be, "R3", "R13", "R1", "R1UnitaMisura", "R13UnitaMisura"))
+        Assert.Equal({"48", "130", "0", "1", "1", "120", "1"}, fnV(be, "R3", "R13", "R1", "R1UnitaMisura", "R13UnitaMisura", "giacenza", "giacenzaUnitaMisura"))
         Assert.Empty(fnDelCer("BD", "990701"))
         Assert.Equal("40", fnV(fnDelCer("BD", "990702").Single, "D15")(0))
         Assert.Empty(fnDelCer("BE", "990702"))

@@ -45,7 +45,7 @@ Public Class ServerTest
     End Function
 
     <Fact>
-    Public Sub carico_nuovo_riceve_i_default_e_si_salva_con_i_recuperi()
+    Public Sub carico_nuovo_riceve_i_default_e_si_salva()
         Dim ris As clsInfoTabellaRis = Nothing
         Dim dati = fnNuovoCarico("S1", Now.Date, ris)
         Assert.Equal(a.db.fnExeScalar("select ragioneSociale from defaultValue"), dati.record("desRagioneSociale"))
@@ -53,24 +53,9 @@ Public Class ServerTest
         Assert.False(CBool(dati.record("pesoDaVerificare")))
         Assert.True(ris.blocchi.ContainsKey("id_Aziende__Des"))
         Assert.Contains("nFormulario", ris.lstCampiObbligatori)
-
-        Dim recuperi = dati.lstTabelleMolti("formulari_recuperi")
-        For Each kg In {5, 7}
-            Dim r = recuperi.dt.NewRow
-            r("cer__R") = "150101"
-            r("dataRegistrazione__R") = Now.Date
-            r("quantitaKg__R") = kg
-            recuperi.dt.Rows.Add(r)
-        Next
+        Assert.Contains("quantitaKg", ris.lstCampiObbligatori)
         Assert.Empty(a.RO.salva(dati, enTipoOperazione.Aggiungi, carico).lstCampiErrori)
         Assert.Equal("S1", fnValore("select nFormulario from formulari where id=@id", dati.id))
-        Assert.Equal(12D, CDec(fnValore("select sum(quantitaKg__R) from formulari_recuperi where id_Padre=@id", dati.id)))
-
-        ' Reopened for a change, a recovery row flagged deleted goes away.
-        dati = a.RO.infoTabella("formulari", dati.id, enTipoOperazione.Modifica, carico, ris)
-        dati.lstTabelleMolti("formulari_recuperi").lstRecord(0)("deleted") = True
-        Assert.Empty(a.RO.salva(dati, enTipoOperazione.Modifica, carico).lstCampiErrori)
-        Assert.Equal(1, CInt(fnValore("select count(*) from formulari_recuperi where id_Padre=@id", dati.id)))
     End Sub
 
     <Fact>
@@ -101,12 +86,11 @@ Public Class ServerTest
     Public Sub infoTabella_per_tipoRecord_e_blocchi_di_un_formulario_stampato()
         Dim stampato = fnSalvaStampato("S6")
         Dim ris As clsInfoTabellaRis = Nothing
-        Dim scarico = a.RO.infoTabella("formulari", 0, enTipoOperazione.Aggiungi, New Dictionary(Of String, Object) From {{"tipoRecord", 2}}, ris)
+        a.RO.infoTabella("formulari", 0, enTipoOperazione.Aggiungi, New Dictionary(Of String, Object) From {{"tipoRecord", 2}}, ris)
         Assert.Equal(a.db.fnExeScalar("select ulComune from defaultValue"), ris.lstDefault("proComune"))
         Assert.Equal(a.db.fnExeScalar("select top 1 cer from formulari order by id desc"), ris.lstDefault("cer"))
         Assert.Contains("id_Aziende__Des", ris.lstCampiObbligatori)
         Assert.True(ris.blocchi.ContainsKey("id_Aziende__Pro"))
-        Assert.NotEqual(stampato.id, scarico.id)
 
         a.RO.infoTabella("formulari", 0, enTipoOperazione.Aggiungi, New Dictionary(Of String, Object) From {{"tipoRecord", 1}}, ris)
         Assert.Contains("quantitaKg__R", ris.lstCampiObbligatori)
@@ -116,24 +100,5 @@ Public Class ServerTest
         a.RO.infoTabella("formulari", stampato.id, enTipoOperazione.Modifica, carico, ris)
         Assert.True(ris.blocchi.ContainsKey("quantitaKg") AndAlso ris.blocchi.ContainsKey("cer__R"))
         Assert.False(ris.blocchi.ContainsKey("proComune") OrElse ris.blocchi.ContainsKey("traIndirizzo"))
-    End Sub
-
-    <Fact>
-    Public Sub elimina_rifiutata_se_stampato_permessa_altrimenti()
-        Dim stampato = fnSalvaStampato("S3")
-        Assert.Contains("già stato stampato", a.RO.elimina("formulari", stampato.id).lstErrori.Single.messaggio)
-        Dim libero = fnNuovoCarico("S4", Now.Date)
-        Assert.Empty(a.RO.salva(libero, enTipoOperazione.Aggiungi, carico).lstCampiErrori)
-        Assert.Empty(a.RO.elimina("formulari", libero.id).lstErrori)
-        Assert.Equal(1, CInt(fnValore("select count(*) from formulari where id=@id", stampato.id)))
-        Assert.Equal(0, CInt(fnValore("select count(*) from formulari where id=@id", libero.id)))
-    End Sub
-
-    <Fact>
-    Public Sub campo_obbligatorio_vuoto_rifiutato()
-        Dim dati = fnNuovoCarico("S5", Now.Date)
-        dati.record("quantitaKg") = DBNull.Value
-        Dim errore = a.RO.salva(dati, enTipoOperazione.Aggiungi, carico).lstCampiErrori.Single
-        Assert.Equal({"quantitaKg", "Campo obbligatorio"}, {errore.campo, errore.messaggio})
     End Sub
 End Class

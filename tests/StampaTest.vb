@@ -1,7 +1,10 @@
 Imports System.IO
+Imports System.Xml.Linq
 Imports Xunit
 Imports System.Windows.Forms
 Imports nsServer.clsFunzioniCustom
+Imports <xmlns:w="http://schemas.openxmlformats.org/wordprocessingml/2006/main">
+Imports <xmlns:wp="http://schemas.openxmlformats.org/drawingml/2006/wordprocessingDrawing">
 
 ''' <summary>The printed formulario: frmVCaricoScarico's Stampa fills formulario.docx through clsStampaFormulario.</summary>
 <Collection("ambiente")>
@@ -59,13 +62,17 @@ Public Class StampaTest
         Return dati.id
     End Function
 
-    ''' <summary>Each box of doc: its $placeholder$ and its text.</summary>
-    Private Shared Function fnCaselle(doc As Microsoft.Office.Interop.Word.Document) As Dictionary(Of String, String)
+    ''' <summary>Prints the formulario id; each box of the new .docx in stampe, read from its word/document.xml: its $placeholder$ and its text.</summary>
+    Private Function fnStampa(id As Long) As Dictionary(Of String, String)
+        Dim cartella = Path.Combine(cartellaProgramma, "stampe")
+        Dim prima = If(Directory.Exists(cartella), Directory.GetFiles(cartella), {})
+        fnClickStampa(id)
         Dim caselle As New Dictionary(Of String, String)
-        For i = 1 To doc.Shapes.Count
-            Dim s = doc.Shapes.Item(i)
-            If s.AlternativeText <> "" Then caselle(s.AlternativeText) = s.TextFrame.TextRange.Text
-        Next
+        Using zip As New Compression.ZipArchive(File.OpenRead(Directory.GetFiles(cartella).Except(prima).Single)), s = zip.GetEntry("word/document.xml").Open
+            For Each casella In XDocument.Load(s, LoadOptions.PreserveWhitespace)...<wp:anchor>.Where(Function(x) x.<wp:docPr>.@descr <> "")
+                caselle(casella.<wp:docPr>.@descr) = String.Join(vbCr, casella...<w:txbxContent>.<w:p>.Select(Function(p) String.Concat(p...<w:t>.Select(Function(t) t.Value))))
+            Next
+        End Using
         Return caselle
     End Function
 
@@ -102,15 +109,7 @@ Public Class StampaTest
         Dim id = fnSalvaCarico("STAMPA-1", New Dictionary(Of String, Object) From {
             {"id_Aziende__Pro", idPro}, {"statoFisico", 3}, {"classePericolosita", 4}, {"normativaADR", True},
             {"quantitaKg", 1234.5D}, {"traRagioneSociale", "Trasporti Stampa Spa"}})
-        Dim cartella = Path.Combine(cartellaProgramma, "stampe")
-        Dim prima = If(Directory.Exists(cartella), Directory.GetFiles(cartella), {})
-
-        Dim messaggio = fnClickStampa(id)
-
-        Dim nuovo = Directory.GetFiles(cartella).Except(prima).Single
-        Assert.Matches("^formulario_\d{8}_\d{6}_\d{3}\.docx$", Path.GetFileName(nuovo))
-        If messaggio IsNot Nothing Then Assert.Equal("Il documento è stato salvato in " & nuovo, messaggio)
-        Dim c = fnCaselle(New Microsoft.Office.Interop.Word.Document(nuovo))
+        Dim c = fnStampa(id)
         Assert.Equal("Produttore Stampa Srl - Via Roma 1 - Milano (MI)", c("$proRagioneSociale$"))
         Assert.Equal("Via Dante, 7 24121 Bergamo (BG)", c("$proIndirizzo$"))
         Assert.Equal("STAMPA-1", c("$nFormulario$"))
@@ -134,9 +133,7 @@ Public Class StampaTest
         Dim cmd As New SqlClient.SqlCommand("update formulari set quantitaKg=null where id=@id")
         cmd.Parameters.AddWithValue("@id", id)
         a.db.fnExeScalar(cmd)
-        Dim doc As New ns.nsOffice.clsWordDoc(Path.Combine(cartellaProgramma, "modelli", "formulario.docx"))
-        a.fnSuUI(Sub() Call New nsEcoSystem.clsStampaFormulario(id).fnFillTemplate(doc))
-        Dim c = fnCaselle(doc.ndBase)
+        Dim c = fnStampa(id)
         Assert.Equal({" ", ""}, {c("$Kg$"), c("$quantitaKg$")})
         Assert.Equal({" ", ""}, {c("$Litri$"), c("$quantitaLitri$")})
         Assert.Equal("", c("$classePericolositaDesc$"))

@@ -3,7 +3,7 @@ Public Class frmMAziende
     Protected Overrides Sub fnAssocia()
         MyBase.fnAssocia()
         ' The "sedi" parameter opens the form on the sites page.
-        If TypeOf s.parametro Is Dictionary(Of String, Object) AndAlso DirectCast(s.parametro, Dictionary(Of String, Object)).ContainsKey("sedi") Then
+        If DirectCast(s.parametro, Dictionary(Of String, Object)).ContainsKey("sedi") Then
             tabAzienda.SelectedTab = sedi
         End If
     End Sub

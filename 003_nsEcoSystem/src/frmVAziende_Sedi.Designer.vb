@@ -59,6 +59,7 @@ Partial Class frmVAziende_Sedi
         Me.mnu.btnDuplica.AutoToolTip = False
         Me.mnu.btnDuplica.Name = "btnDuplica"
         Me.mnu.btnDuplica.Size = New System.Drawing.Size(82, 36)
+        Me.mnu.btnDuplica.Visible = False
         '
         '
         '

@@ -54,7 +54,8 @@ Public Module modMUD
                       "RifiutoConsegnatoTerzi", scarichi.Sum(AddressOf fnKg), "nDR", destinatari.Count)
             Dim sf() As String = {"sfSolidoPol", "sfSolidoNonPol", "sfFangosoPal", "sfLiquido"}
             For i = 1 To 4
-                ba(sf(i - 1)).Valore = If(formulari.Any(Function(r) r("statoFisico").ToString = i.ToString), 1, 0)
+                Dim stato As String = i.ToString
+                ba(sf(i - 1)).Valore = If(formulari.Any(Function(r) r("statoFisico").ToString = stato), 1, 0)
             Next
             For Each campo In {"UnitaMisura1", "UnitaMisura2", "UnitaMisura3", "UMTras", "UnitaMisura4"}
                 ba(campo).Valore = 1
@@ -84,7 +85,7 @@ Public Module modMUD
                 Dim rec As Record
                 If lettera = "R" Then
                     rec = New clsRecordBE
-                    fnImposta(rec, anno, cf, "giacenza", 0, "giacenzaUnitaMisura", 1)
+                    fnImposta(rec, anno, cf, "giacenza", fnGiacenza(anno, cer), "giacenzaUnitaMisura", 1)
                 Else
                     rec = New clsRecordBD
                     fnImposta(rec, anno, cf, "tipImpianto", 0, "opArt191", 0, "CategoriaDiscarica", 0, "Quantita", If(perCodice.ContainsKey("D1"), perCodice("D1"), 0))
@@ -102,7 +103,7 @@ Public Module modMUD
         fnImposta(ab, anno, cf, "nRIF", nScheda, "nINT", 0, "AUT", 0, "ROT", 0, "FRA", 0, "nTraRaee", 0, "nCrRaee", 0, "IMB", 0)
 
         Dim xx As New clsRecordXX
-        fnImposta(xx, anno, cf, "Release", My.Application.Info.Version.ToString(3), "TipoFile", 1, "DataCreazione", Now.ToString("yyyyMMdd"),
+        fnImposta(xx, anno, cf, "codiceFiscale", cf, "Release", My.Application.Info.Version.ToString(3), "TipoFile", 1, "DataCreazione", Now.ToString("yyyyMMdd"),
                   "OraCreazione", Now.ToString("HHmmss"), "nTotRecord", lstRecord.Count, "FILLER-01", 0, "RagioneSociale", dv("ragioneSociale"),
                   "Via", dv("slIndirizzo"), "Civico", dv("slNCivico"), "CAP", dv("slCAP"), "Citta", dv("slComune"), "SiglaProvincia", dv("slProvincia"),
                   "PrefissoTelefonico", dv("slPrefTel"), "NumeroTelefonico", dv("slTel"))
@@ -129,7 +130,6 @@ Public Module modMUD
             rec("CodiceFiscaleIdentificativo").Valore = cf
             rec("CodiceIdentificazioneUL").Valore = ""
         End If
-        If fnHaCampo(rec, "codiceFiscale") AndAlso TypeOf rec Is clsRecordXX Then rec("codiceFiscale").Valore = cf
         For i = 0 To campiValori.Length - 1 Step 2
             rec(campiValori(i)).Valore = campiValori(i + 1)
         Next
@@ -148,6 +148,14 @@ Public Module modMUD
     ''' </summary>
     Private Function fnKg(ByVal dr As DataRow) As Decimal
         Return ns._object.nvl(dr("quantitaKgVerificato"), ns._object.nvl(dr("quantitaKg"), 0D))
+    End Function
+
+    ''' <summary>
+    ''' The stock of the CER on the year's last day, counted as ndGiacenza counts it: movements and
+    ''' corrections dated before the first day of the next year.
+    ''' </summary>
+    Private Function fnGiacenza(ByVal anno As Integer, ByVal cer As String) As Decimal
+        Return ns._object.nvl(fnDT("select sum(tot) from (select sum((case tipoRecord when 0 then 1 else -1 end) * (case when quantitaKgVerificato is not null then quantitaKgVerificato else quantitaKg end)) as tot from vRegistroCS where cer=@cer and dataRegistrazione<@dataF union all select sum(quantitaKg) from correzioniGiacenze where cer=@cer and data<@dataF) T", anno, cer).Rows(0)(0), 0D)
     End Function
 
     Private Function fnDT(ByVal sql As String, ByVal anno As Integer, ByVal cer As String) As DataTable

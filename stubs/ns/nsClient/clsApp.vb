@@ -85,7 +85,7 @@ Namespace nsClient
         End Property
 
         ''' <summary>Un MessageBox; il pulsante premuto in .button.</summary>
-        Public Overridable Function msgBox(testo As String, tipo As enMsgType, pulsanti As enMsgButton) As clsMsgBoxRis
+        Public Function msgBox(testo As String, tipo As enMsgType, pulsanti As enMsgButton) As clsMsgBoxRis
             Dim r = MessageBox.Show(testo, "EcoSystem", If(pulsanti = enMsgButton.yesNo, MessageBoxButtons.YesNo, MessageBoxButtons.OK),
                                     If(tipo = enMsgType.yesNo, MessageBoxIcon.Question, MessageBoxIcon.Information))
             Return New clsMsgBoxRis With {.button = If(r = DialogResult.Yes, enMsgButton.yes, If(r = DialogResult.No, enMsgButton.no, enMsgButton.ok))}
@@ -161,8 +161,8 @@ Namespace nsClient
             Return fnApriFormMod(nomeTabella, 0, tipo, enTipoOperazione.Aggiungi, parametri, chiamante)
         End Function
 
-        ''' <summary>La form di modifica tipo, modale, sul record id di nomeTabella (o su uno nuovo); parametri in s.parametro.</summary>
-        Private Function fnApriFormMod(nomeTabella As String, id As Long, tipo As Type, op As enTipoOperazione, parametri As Object, chiamante As Form) As DialogResult
+        ''' <summary>La form di modifica tipo, modale, sul record id di nomeTabella (o su uno nuovo, copia di id se c'è); parametri in s.parametro.</summary>
+        Friend Function fnApriFormMod(nomeTabella As String, id As Long, tipo As Type, op As enTipoOperazione, parametri As Object, chiamante As Form) As DialogResult
             Using f = CType(Activator.CreateInstance(tipo), frmModelloMod)
                 f.s.nomeTabella = nomeTabella
                 f.s.id = id
@@ -191,7 +191,7 @@ Namespace nsClient
         ''' Riempie il modello (un .docx della cartella cartellaModelli) con stampa, lo salva come nuovo .docx nella
         ''' cartella cartellaStampe e lo apre con il visualizzatore del sistema; se non ce n'è, dice dove si trova.
         ''' </summary>
-        Public Function fnStampa(stampa As IPrintPublishViewWordDoc, modello As String) As String
+        Public Sub fnStampa(stampa As IPrintPublishViewWordDoc, modello As String)
             Dim doc As New ns.nsOffice.clsWordDoc(IO.Path.Combine(app.config.fnCartella("cartellaModelli"), modello))
             stampa.fnFillTemplate(doc)
             stampa.fnBeforeView(doc)
@@ -204,8 +204,7 @@ Namespace nsClient
             Catch ex As Exception
                 app.msgBox("Il documento è stato salvato in " & percorso, enMsgType.info, enMsgButton.ok)
             End Try
-            Return percorso
-        End Function
+        End Sub
     End Class
 
 End Namespace

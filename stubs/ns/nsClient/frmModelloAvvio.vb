@@ -11,13 +11,8 @@ Namespace nsClient
     Public Class frmModelloAvvio
         Inherits Form
 
-        Private ReadOnly tlsStato As New ToolStrip With {.Dock = DockStyle.Top, .AutoSize = False, .Height = 28, .GripStyle = ToolStripGripStyle.Hidden}
-        Private ReadOnly lblUtente As New ToolStripLabel
-
         Public Sub New()
             IsMdiContainer = True
-            tlsStato.Items.Add(lblUtente)
-            Controls.Add(tlsStato)
         End Sub
 
         Protected Overrides Sub OnLoad(e As EventArgs)
@@ -56,7 +51,6 @@ Namespace nsClient
                 app.user.id = f.idUtente
             End Using
             app.user.ndCaricaDr()
-            lblUtente.Text = "Utente: " & app.user.dr("username")
             Return True
         End Function
     End Class

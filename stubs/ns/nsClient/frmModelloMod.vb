@@ -97,25 +97,47 @@ Namespace nsClient
                 If ris.blocchi.ContainsKey(c.ndNomeCampo) Then c.fnBlocca(ris.blocchi(c.ndNomeCampo))
             Next
             For Each g In fnGriglie()
-                Dim righe = s.dati.lstTabelleMolti(g.Name).dt.DefaultView
-                righe.RowFilter = "deleted = false"
-                g.DataSource = righe
-                For Each col As DataGridViewColumn In g.Columns
-                    If col.Name = "deleted" Then col.Visible = False
-                    If ris.blocchi.ContainsKey(col.Name) Then
-                        col.ReadOnly = True
-                        col.ToolTipText = ris.blocchi(col.Name)
-                    End If
-                Next
-                RemoveHandler g.UserDeletingRow, AddressOf fnRigaEliminata
-                AddHandler g.UserDeletingRow, AddressOf fnRigaEliminata
+                ' Mono perde le righe scritte nella riga nuova della DataGridView: la griglia scrive in una riga vuota
+                ' tenuta in fondo alla tabella, e il tasto Canc segna deleted le righe scelte.
+                Dim dt = s.dati.lstTabelleMolti(g.Name).dt
+                dt.Rows.Add()
+                g.AllowUserToAddRows = False
+                g.AllowUserToDeleteRows = False
+                RemoveHandler g.ColumnAdded, AddressOf fnColonnaAggiunta
+                AddHandler g.ColumnAdded, AddressOf fnColonnaAggiunta
+                RemoveHandler g.KeyDown, AddressOf fnRigaEliminata
+                AddHandler g.KeyDown, AddressOf fnRigaEliminata
+                RemoveHandler g.CellValueChanged, AddressOf fnCellaModificata
+                AddHandler g.CellValueChanged, AddressOf fnCellaModificata
+                dt.DefaultView.RowFilter = "deleted = false"
+                g.DataSource = dt.DefaultView
             Next
         End Sub
 
-        ''' <summary>Una riga figlia tolta dalla griglia resta nei dati segnata deleted (il server la cancella).</summary>
-        Private Sub fnRigaEliminata(sender As Object, e As DataGridViewRowCancelEventArgs)
-            e.Cancel = True
-            CType(e.Row.DataBoundItem, DataRowView).Row("deleted") = True
+        ''' <summary>Le colonne di una griglia figlia: deleted nascosta, quelle di ris.blocchi in sola lettura.</summary>
+        Private Sub fnColonnaAggiunta(sender As Object, e As DataGridViewColumnEventArgs)
+            If e.Column.Name = "deleted" Then e.Column.Visible = False
+            If ris.blocchi.ContainsKey(e.Column.Name) Then
+                e.Column.ReadOnly = True
+                e.Column.ToolTipText = ris.blocchi(e.Column.Name)
+            End If
+        End Sub
+
+        ''' <summary>Scritta la riga vuota in fondo, se ne aggiunge un'altra.</summary>
+        Private Sub fnCellaModificata(sender As Object, e As DataGridViewCellEventArgs)
+            Dim g = CType(sender, DataGridView)
+            If e.RowIndex = g.Rows.Count - 1 Then CType(g.DataSource, DataView).Table.Rows.Add()
+        End Sub
+
+        ''' <summary>Le righe figlie tolte dalla griglia (Canc) restano nei dati segnate deleted (il server le cancella).</summary>
+        Private Sub fnRigaEliminata(sender As Object, e As KeyEventArgs)
+            Dim g = CType(sender, DataGridView)
+            If e.KeyCode <> Keys.Delete OrElse g.IsCurrentCellInEditMode Then Return
+            Dim dt = CType(g.DataSource, DataView).Table
+            For Each r In g.SelectedRows.Cast(Of DataGridViewRow).Select(Function(x) CType(x.DataBoundItem, DataRowView).Row).ToList
+                r("deleted") = True
+            Next
+            If CBool(dt.Rows(dt.Rows.Count - 1)("deleted")) Then dt.Rows.Add()
         End Sub
 
         ''' <summary>
@@ -128,16 +150,16 @@ Namespace nsClient
                 g.EndEdit()
                 If g.IsCurrentRowDirty Then g.BindingContext(g.DataSource).EndCurrentEdit()
             Next
-            ' Una riga figlia vuota (la riga nuova lasciata dalla griglia) non è un record.
-            For Each r In s.dati.lstTabelleMolti.Values.SelectMany(Function(d) d.lstRecord).Where(Function(x) x.RowState = DataRowState.Added)
-                If r.Table.Columns.Cast(Of DataColumn).All(Function(c) c.ColumnName = "id" OrElse c.ColumnName = "id_Padre" OrElse c.ColumnName = "deleted" OrElse r(c).Equals(If(c.DefaultValue, DBNull.Value))) Then r("deleted") = True
-            Next
             Dim campi = fnCampi()
             For Each c In campi
                 c.setErr(Nothing)
                 If c.getErr.tipo Then esito.lstErrori.Add(s.dati.id, c.ndNomeCampo, c.getErr.messaggio, False)
             Next
             If esito.lstErrori.Count > 0 Then Return esito
+            ' Una riga figlia vuota (la riga nuova lasciata dalla griglia) non è un record.
+            For Each r In s.dati.lstTabelleMolti.Values.SelectMany(Function(d) d.lstRecord).Where(Function(x) x.RowState = DataRowState.Added)
+                If r.Table.Columns.Cast(Of DataColumn).All(Function(c) c.ColumnName = "id" OrElse c.ColumnName = "id_Padre" OrElse c.ColumnName = "deleted" OrElse r(c).Equals(If(c.DefaultValue, DBNull.Value))) Then r("deleted") = True
+            Next
             For Each r In s.dati.lstTabelleMolti.Values.SelectMany(Function(d) d.lstRecord)
                 r.ClearErrors()
             Next
@@ -158,11 +180,16 @@ Namespace nsClient
             If altri.Count > 0 Then app.msgBox(String.Join(vbCrLf, altri), enMsgType.info, enMsgButton.ok)
             esito.ok = esito.lstErrori.Count = 0
             If esito.ok Then DialogResult = DialogResult.OK
+            ' Non salvato: la riga vuota torna in fondo alle griglie.
+            For Each dt In fnGriglie().Where(Function(g) Not esito.ok).Select(Function(g) CType(g.DataSource, DataView).Table)
+                If CBool(dt.Rows(dt.Rows.Count - 1)("deleted")) Then dt.Rows.Add()
+            Next
             Return esito
         End Function
 
         Private Sub bttNuovo_Click(sender As Object, e As EventArgs) Handles bttNuovo.Click
             s.tipoOperazione = enTipoOperazione.Aggiungi
+            s.id = 0
             fnCarica()
         End Sub
 

@@ -72,15 +72,11 @@ Namespace nsClient
             dgv.fnRefresh()
         End Sub
 
-        ''' <summary>Un record nuovo con i valori della riga corrente, tranne l'id.</summary>
+        ''' <summary>Un record nuovo copia del record corrente e delle sue righe figlie, letti dal database, tranne gli id.</summary>
         Private Sub fnMnuDuplicaClick()
             Dim dr = dgv.drSelezionata
             If dr Is Nothing Then Return
-            Dim parametri As New Dictionary(Of String, Object)(New ns.ndGen.clsCaseInsensitiveEqualityComparer)
-            For Each c As DataColumn In dr.Table.Columns
-                If Not c.ColumnName.Equals("id", StringComparison.OrdinalIgnoreCase) Then parametri(c.ColumnName) = dr(c)
-            Next
-            app.frm.fnApriFormMod_Aggiungi(ndNomeTabella, fnFrmModType(dr), parametri, Me)
+            app.frm.fnApriFormMod(ndNomeTabella, dgv.idSelezionato, fnFrmModType(dr), nsServer.clsFunzioniCustom.enTipoOperazione.Aggiungi, Nothing, Me)
             dgv.fnRefresh()
         End Sub
 

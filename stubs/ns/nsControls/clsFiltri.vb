@@ -138,17 +138,13 @@ Namespace nsControls
             RaiseEvent evFiltroModificato(Me, EventArgs.Empty)
         End Sub
 
+        ''' <summary>Il programma usa il filtro per anno solo con ndCustom: le righe le filtra il suo evFilterCustom.</summary>
         Public Function fnWhere(cmd As SqlCommand) As String Implements ns.iFilter.fnWhere
-            If ndCustom OrElse ndValue Is Nothing Then Return ""
-            Dim da = "@f" & cmd.Parameters.Count
-            cmd.Parameters.AddWithValue(da, New Date(CInt(ndValue), 1, 1))
-            Dim a = "@f" & cmd.Parameters.Count
-            cmd.Parameters.AddWithValue(a, New Date(CInt(ndValue), 12, 31, 23, 59, 59))
-            Return ndNomeCampo & " between " & da & " and " & a
+            Return ""
         End Function
 
         Public Function fnVerifica(dr As DataRow) As Boolean Implements ns.iFilter.fnVerifica
-            Return ndCustom OrElse ndValue Is Nothing OrElse (Not IsDBNull(dr(ndNomeCampo)) AndAlso CDate(dr(ndNomeCampo)).Year = CInt(ndValue))
+            Return True
         End Function
     End Class
 

@@ -77,14 +77,6 @@ Namespace nsControls
         End Sub
 
         ''' <summary>Invio sceglie la riga corrente (evRigaScelta).</summary>
-        Protected Overrides Function ProcessDialogKey(keyData As Keys) As Boolean
-            If keyData = Keys.Enter AndAlso p.drSelezionata IsNot Nothing Then
-                p.fnScegli()
-                Return True
-            End If
-            Return MyBase.ProcessDialogKey(keyData)
-        End Function
-
         Protected Overrides Sub OnKeyDown(e As KeyEventArgs)
             If e.KeyCode = Keys.Enter AndAlso p.drSelezionata IsNot Nothing Then
                 e.Handled = True

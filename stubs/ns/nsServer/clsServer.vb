@@ -33,18 +33,23 @@ Namespace nsServer
         ''' <summary>
         ''' Il record (nuovo se Aggiungi: id da fnNewId, testi "", bit False, il resto DBNull, poi i parametri che
         ''' sono colonne) con le sue tabelle figlie; in ris i default, i blocchi e i campi obbligatori dei hook.
+        ''' Aggiungi con un id (Duplica): il nuovo record è la copia di quel record e delle sue righe figlie (id nuovi al salva).
         ''' </summary>
         Public Function infoTabella(nomeTabella As String, id As Long, tipoOperazione As enTipoOperazione, lstPar As Dictionary(Of String, Object), ByRef ris As clsInfoTabellaRis) As clsDati
+            Dim idCopia = If(tipoOperazione = enTipoOperazione.Aggiungi, id, 0)
             If tipoOperazione = enTipoOperazione.Aggiungi Then id = fnNewId()
             Using cn = db.fnOpenCn, t = cn.BeginTransaction
-                Dim dati = fnCarica(nomeTabella, id, t)
+                Dim dati = fnCarica(nomeTabella, If(idCopia <> 0, idCopia, id), t)
                 If tipoOperazione = enTipoOperazione.Aggiungi Then
-                    Dim r = dati.dt.NewRow
+                    Dim r = If(idCopia <> 0, dati.dt.Rows(0), dati.dt.NewRow)
                     r("id") = id
                     For Each kv In lstPar
                         If dati.dt.Columns.Contains(kv.Key) Then r(kv.Key) = kv.Value
                     Next
-                    dati.dt.Rows.Add(r)
+                    If idCopia = 0 Then dati.dt.Rows.Add(r)
+                    For Each riga In dati.lstTabelleMolti.Values.SelectMany(Function(d) d.lstRecord)
+                        riga("id") = DBNull.Value
+                    Next
                 End If
                 ris = New clsInfoTabellaRis
                 fnInfoTabella(dati, tipoOperazione, lstPar, False, ris, t)
