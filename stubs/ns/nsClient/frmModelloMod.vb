@@ -133,10 +133,15 @@ Namespace nsClient
         Private Sub fnRigaEliminata(sender As Object, e As KeyEventArgs)
             Dim g = CType(sender, DataGridView)
             If e.KeyCode <> Keys.Delete OrElse g.IsCurrentCellInEditMode Then Return
-            Dim dt = CType(g.DataSource, DataView).Table
             For Each r In g.SelectedRows.Cast(Of DataGridViewRow).Select(Function(x) CType(x.DataBoundItem, DataRowView).Row).ToList
                 r("deleted") = True
             Next
+            fnRigaVuota(g)
+        End Sub
+
+        ''' <summary>Se la riga vuota in fondo alla griglia è stata tolta (segnata deleted), ne aggiunge un'altra.</summary>
+        Private Shared Sub fnRigaVuota(g As DataGridView)
+            Dim dt = CType(g.DataSource, DataView).Table
             If CBool(dt.Rows(dt.Rows.Count - 1)("deleted")) Then dt.Rows.Add()
         End Sub
 
@@ -156,7 +161,7 @@ Namespace nsClient
                 If c.getErr.tipo Then esito.lstErrori.Add(s.dati.id, c.ndNomeCampo, c.getErr.messaggio, False)
             Next
             If esito.lstErrori.Count > 0 Then Return esito
-            ' Una riga figlia vuota (la riga nuova lasciata dalla griglia) non è un record.
+            ' Una riga figlia vuota (la riga vuota in fondo alla griglia) non è un record.
             For Each r In s.dati.lstTabelleMolti.Values.SelectMany(Function(d) d.lstRecord).Where(Function(x) x.RowState = DataRowState.Added)
                 If r.Table.Columns.Cast(Of DataColumn).All(Function(c) c.ColumnName = "id" OrElse c.ColumnName = "id_Padre" OrElse c.ColumnName = "deleted" OrElse r(c).Equals(If(c.DefaultValue, DBNull.Value))) Then r("deleted") = True
             Next
@@ -181,9 +186,7 @@ Namespace nsClient
             esito.ok = esito.lstErrori.Count = 0
             If esito.ok Then DialogResult = DialogResult.OK
             ' Non salvato: la riga vuota torna in fondo alle griglie.
-            For Each dt In fnGriglie().Where(Function(g) Not esito.ok).Select(Function(g) CType(g.DataSource, DataView).Table)
-                If CBool(dt.Rows(dt.Rows.Count - 1)("deleted")) Then dt.Rows.Add()
-            Next
+            If Not esito.ok Then fnGriglie().ToList.ForEach(AddressOf fnRigaVuota)
             Return esito
         End Function
 
