@@ -110,7 +110,7 @@ Public Class clsStampaFormulario
       valori.Add("$adrSI$", " ")
       valori.Add("$adrNO$", "X")
     End If
-    valori.Add("$annotazioni$", Trim(drFormulario("annotazioni")).Replace(vbCr & vbLf, vbCr & vbLf))
+    valori.Add("$annotazioni$", Trim(drFormulario("annotazioni")).Replace(vbCr & vbLf, vbCr))
 
     ' The destination code's first letter picks the box: D marks disposal, R marks recovery, and
     ' any other value marks neither.

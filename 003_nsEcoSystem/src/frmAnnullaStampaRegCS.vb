@@ -49,6 +49,8 @@ Public Class frmAnnullaStampaRegCS
                             Exit Sub
                         End If
                         annullaOperazioni(r.Item("anno"), r.Item("daN"))
+                    Else
+                        annullaOperazioni(r.Item("anno"), 0)
                     End If
                     Me.Close()
                 End If

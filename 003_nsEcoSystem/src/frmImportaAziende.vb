@@ -27,8 +27,11 @@ Public Class frmImportaAziende
         Dim cn As New OleDbConnection("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" + fileXls + ";Extended Properties=""Excel 8.0;HDR=NO;IMEX=1""")
         cn.Open()
         Dim dt As DataTable
-        dt = ndExeDT(cn, "select * from [clienti$]")
-        cn.Close()
+        Try
+            dt = ndExeDT(cn, "select * from [clienti$]")
+        Finally
+            cn.Close()
+        End Try
         For i = 0 To dt.Columns.Count - 1
             ' Names each column after its row-0 cell so rows can be read by header text. An empty
             ' sheet has no row 0 and fails here.
@@ -65,7 +68,6 @@ Public Class frmImportaAziende
                 Dim cap = toVarchar(r("CAP"))
                 rowInsSede.par("cap") = cap
                 Dim trovaCodiceIstat = ndTrovaIstat(rowInsSede.par("cap"), rowInsSede.par("comune"), rowInsSede.par("provincia"))
-                If trovaCodiceIstat.istatComune = "" Then Stop
                 rowInsSede.par("istatComune") = trovaCodiceIstat.istatComune
                 rowInsSede.par("istatProvincia") = trovaCodiceIstat.istatProvincia
                 rowInsSede.fnEsegui(RO.fnNewId)
@@ -166,8 +168,7 @@ Public Class frmImportaAziende
                 Return r
             End If
         End If
-        Stop
-        Return Nothing
+        Return New clsTrovaIstatRis
     End Function
 
     Private Function toVarchar(value As Object) As String

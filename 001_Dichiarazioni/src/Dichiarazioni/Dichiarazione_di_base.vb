@@ -46,22 +46,23 @@ Public Class alfa
             If TypeOf value Is String = False Then
                 Throw New Exception("Per questo tipo di campo il valore deve essere string" & " (" & Me.Nome & ")")
             End If
-            myvalore = value
+            Dim v As String = value
             ' The replacements run before ToUpper, so only the lower-case accented letters listed
             ' here are rewritten, and each one becomes two characters.
-            myvalore = myValore.Replace("à", "A'")
-            myvalore = myValore.Replace("è", "E'")
-            myvalore = myValore.Replace("é", "E'")
-            myvalore = myValore.Replace("ì", "I'")
-            myvalore = myValore.Replace("ù", "U'")
-            myvalore = myValore.Replace("ò", "O'")
-            myvalore = myValore.ToUpper
+            v = v.Replace("à", "A'")
+            v = v.Replace("è", "E'")
+            v = v.Replace("é", "E'")
+            v = v.Replace("ì", "I'")
+            v = v.Replace("ù", "U'")
+            v = v.Replace("ò", "O'")
+            v = v.ToUpper
 
             ' The length is measured after the rewrite, so "caffè" has 5 characters but "CAFFE'"
-            ' counts as 6 against Lung.
-            If Len(myvalore) > Lung Then
-                Throw New Exception("Superata la lunghezza massima per questo campo (" & Me.Nome & "). Valore attuale: " & myvalore)
+            ' counts as 6 against Lung. A refused value leaves the field as it was.
+            If Len(v) > Lung Then
+                Throw New Exception("Superata la lunghezza massima per questo campo (" & Me.Nome & "). Valore attuale: " & v)
             End If
+            myvalore = v
             nonAssegnato = False
         End Set
 
@@ -125,12 +126,12 @@ Public Class num
             ' The pattern of Interi zeros pads the integer part on the left, so with Interi 4 the
             ' value 12 becomes "0012". The decimal separator is always the literal comma below,
             ' whatever the current culture.
-            Valore = String.Format("{0:" & P & "}", Math.Floor(myValore))
+            Valore = If(myValore < 0, "-", "") & String.Format("{0:" & P & "}", Math.Truncate(Math.Abs(myValore)))
             If Decimali > 0 Then
                 ' The fraction is scaled to a whole number of Decimali digits: 12.5 with Decimali
                 ' 3 gives 500, printed as "500". The conversion to Integer rounds, which absorbs
                 ' tiny errors from the Double power of ten.
-                Piccolo = (myValore - Math.Floor(myValore)) * 10 ^ Decimali
+                Piccolo = (Math.Abs(myValore) - Math.Truncate(Math.Abs(myValore))) * 10 ^ Decimali
                 Valore &= "," & String.Format("{0:" & D & "}", Piccolo)
             End If
             Return Valore
@@ -144,22 +145,23 @@ Public Class num
         End Get
         Set(value As Object)
             If IsNumeric(value) = False Then Throw New Exception("Per questo tipo di campo il valore deve essere numerico" & " (" & Me.Nome & ")")
-            myValore = value
+            Dim v As Decimal = value
             'controllo lunghezza parte intera
             Dim i As Integer
             Dim dec As String
             ' The integer part is held in an Integer, so a value beyond its range fails here with
             ' an overflow instead of the length message below.
-            i = Math.Floor(myValore)
+            i = Math.Floor(v)
             ' At most 14 fraction digits are kept, without trailing zeros, and Mid skips the
             ' leading "0" and separator. So 0.125 gives "125", 3 digits, and a whole number gives
             ' "0", which becomes "", meaning zero decimals.
-            dec = String.Format("{0:0.##############}", myValore - i)
+            dec = String.Format("{0:0.##############}", v - i)
             dec = Mid(dec, 3)
             ' A minus sign counts as one of the Interi characters.
-            If Len(CStr(i)) > Interi Then Throw New Exception("Superata la lunghezza massima della parte intera per questo campo" & " (" & Me.Nome & "). Valore attuale: " & myValore)
-            If Len(dec) > Decimali Then Throw New Exception("Superata la lunghezza massima della parte decimale per questo campo" & " (" & Me.Nome & "). Valore attuale: " & myValore)
-
+            If Len(CStr(i)) > Interi Then Throw New Exception("Superata la lunghezza massima della parte intera per questo campo" & " (" & Me.Nome & "). Valore attuale: " & v)
+            If Len(dec) > Decimali Then Throw New Exception("Superata la lunghezza massima della parte decimale per questo campo" & " (" & Me.Nome & "). Valore attuale: " & v)
+            ' A refused value leaves the field as it was.
+            myValore = v
             nonAssegnato = False
         End Set
     End Property
