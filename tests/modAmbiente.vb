@@ -27,7 +27,7 @@ Public Class clsAmbiente
         ' Mono's file dialogs open on the desktop folder and stop on a message when it is missing.
         Directory.CreateDirectory(Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.Personal), "Desktop"))
         fileDb = Path.Combine(Path.GetTempPath, Guid.NewGuid.ToString & ".db")
-        Dim cartellaDb = Path.Combine(radice, "003_nsEcoSystem", "db")
+        Dim cartellaDb = Path.Combine(radice, "nsEcoSystem", "db")
         server = Process.Start(New ProcessStartInfo("mono", String.Format("""{0}"" --port {1} --db ""{2}"" --schema ""{3}"" --data ""{4}""",
             Path.Combine(radice, "stubs", "SqlServer", "bin", "Debug", "net48", "SqlServer.exe"), porta, fileDb,
             Path.Combine(cartellaDb, "schema.sql"), Path.Combine(cartellaDb, "dati.sql"))) With {.UseShellExecute = False})
