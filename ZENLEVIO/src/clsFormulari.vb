@@ -98,7 +98,7 @@ Public Class clsFormulari
                 ris.blocchi.addBloccaCampo("id_Aziende__Des", "")
                 ' Fills the "des" fields from the defaultValue row. The locked field above stops
                 ' the user from choosing a different destination.
-                ndCaricaLoroAzienda("des", ris.lstDefault, par.t)
+                ndCaricaNostraAzienda("des", ris.lstDefault, par.t)
 
                 'imposta i campi obbligatori
                 ris.lstCampiObbligatori.Add("statoFisico")
@@ -133,7 +133,7 @@ Public Class clsFormulari
                 'il produttore siamo sempre noi
                 ris.blocchi.addBloccaCampo("id_Aziende__Pro", "")
                 ' Same as the type 0 case, but this fills the "pro" fields instead of "des".
-                ndCaricaLoroAzienda("pro", ris.lstDefault, par.t)
+                ndCaricaNostraAzienda("pro", ris.lstDefault, par.t)
 
                 'imposta i campi obbligatori
                 ris.lstCampiObbligatori.Add("statoFisico")
@@ -182,8 +182,6 @@ Public Class clsFormulari
             Else
                 'verifica solo se la data è stata modificata
                 If CDate(dr(campoData)) <> dataOld Then
-                    Dim annoOld = CDate(dr(campoData)).Year
-
                     'verifica che la data non sia minore dell'ultima registrazione già stampata sul registro di carico/scarico
                     Dim cmd As New SqlClient.SqlCommand("Select Max(dataRegistrazione) from formulari where nRegistrazione is not null", t.Connection, t)
                     ' With no printed rows, Max returns NULL and falls back to 1/1/2001, so any
@@ -251,7 +249,7 @@ Public Class clsFormulari
     ''' throws if a key already exists, so each prefix may be loaded only once per call. infoTabella
     ''' loads "des" or "pro", never both.
     ''' </summary>
-    Private Sub ndCaricaLoroAzienda(prefisso As String, ByVal lstDefault As Dictionary(Of String, Object), ByVal t As SqlClient.SqlTransaction)
+    Private Sub ndCaricaNostraAzienda(prefisso As String, ByVal lstDefault As Dictionary(Of String, Object), ByVal t As SqlClient.SqlTransaction)
         'carica la nostra azienda
         Dim dr = db.fnExeDR("Select * from defaultValue")
 

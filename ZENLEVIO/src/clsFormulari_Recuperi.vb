@@ -39,7 +39,7 @@ Public Class clsFormulari_Recuperi
             ' The old row is matched by position i, which relies on current and old rows being in
             ' the same order. With no old row, dataOld is 1/1/1900 and the date is always checked.
             If Not IsNothing(par.datiOld.lstTabelleMolti("formulari_recuperi").lstRecord(i)) Then dataOld = _object.nvl(par.datiOld.lstTabelleMolti("formulari_recuperi").lstRecord(i)("dataRegistrazione__R"), #1/1/1900#)
-            clsFormulari.ndVerificaDataRegistrazione(CLng(dr("id")), "dataRegistrazione__R", dr, dataOld, ris, par.t)
+            clsFormulari.ndVerificaDataRegistrazione(id, "dataRegistrazione__R", dr, dataOld, ris, par.t)
 
         Next
     End Sub

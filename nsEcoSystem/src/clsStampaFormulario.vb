@@ -16,7 +16,7 @@ Public Class clsStampaFormulario
 
   Public Sub fnFillTemplate(doc As ns.nsOffice.clsWordDoc) Implements clsDocGest.IPrintPublishViewWordDoc.fnFillTemplate
     Dim drFormulario As DataRow
-    drFormulario = CType(nsClient.modAvvio.db, ns.nsDB.clsSqlDb).fnExeDR("Select F.*,Lsf.value as statoFisicoDesc,Lcp.value as classePericolositaDesc from formulari F" &
+    drFormulario = nsClient.modAvvio.db.fnExeDR("Select F.*,Lsf.value as statoFisicoDesc,Lcp.value as classePericolositaDesc from formulari F" &
                                   " left join _list Lsf on Lsf.nameList='statoFisico' and Lsf.code=F.statoFisico" &
                                   " left join _list Lcp on Lcp.nameList='classePericolosita' and Lcp.code=F.classePericolosita where F.id=" & _idFormulari)
     'Recupera la sede legale del produttore

@@ -1,7 +1,7 @@
 Public Class frmAnnullaStampaRegCS
     Dim dt As New DataTable
 
-    Private Sub frmDownload_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmAnnullaStampaRegCS_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         dt.Columns.Add("anno", GetType(Integer))
         dt.Columns.Add("daN", GetType(Integer))

@@ -35,7 +35,6 @@ Public Class frmAvvio
             Exit Function
         End If
 
-        Dim dr As DataRow = db.fnExeDR("select * from _users where id=" & app.user.id)
         mnuAmministrazione.Visible = app.user.isAdmin
         ' Import and stock correction show only for isPrg users; the designer hides them by
         ' default.

@@ -6,9 +6,6 @@ Imports nsControls
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 Imports nsClient
-Imports nsDichiarazioni
-Imports ns_temp
-Imports ns.Mail
 
 Public Class frmImportaAziende
 
@@ -65,8 +62,7 @@ Public Class frmImportaAziende
                 rowInsSede.par("indirizzo") = toVarchar(r("Indirizzo"))
                 rowInsSede.par("nCivico") = ""
                 rowInsSede.par("comune") = toVarchar(r("Città"))
-                Dim cap = toVarchar(r("CAP"))
-                rowInsSede.par("cap") = cap
+                rowInsSede.par("cap") = toVarchar(r("CAP"))
                 Dim trovaCodiceIstat = ndTrovaIstat(rowInsSede.par("cap"), rowInsSede.par("comune"), rowInsSede.par("provincia"))
                 rowInsSede.par("istatComune") = trovaCodiceIstat.istatComune
                 rowInsSede.par("istatProvincia") = trovaCodiceIstat.istatProvincia
@@ -99,7 +95,7 @@ Public Class frmImportaAziende
         If comune = "STRAVINA - CAVEDINE" Then comune = "CAVEDINE"
         ' Tries postcode first. Within a shared postcode, it matches on town, then hamlet, then a
         ' town name contained in the input.
-        Dim rowsFound = CType(l.comuni, clsSourceControlList_OnlyValue).fnFind("cap", cap, Nothing)
+        Dim rowsFound = l.comuni.fnFind("cap", cap, Nothing)
         If rowsFound.Count = 1 Then
             r.istatComune = rowsFound(0)("istatComune")
             r.istatProvincia = rowsFound(0)("istatProvincia")
@@ -133,7 +129,7 @@ Public Class frmImportaAziende
                 If r.istatComune <> rowsFound(i)("istatComune") OrElse _
                     r.istatProvincia <> rowsFound(i)("istatProvincia") Then
                     ' Rows with differing codes fall back to a single hamlet match.
-                    rowsFound = CType(l.comuni, clsSourceControlList_OnlyValue).fnFind("frazione", comune, Nothing)
+                    rowsFound = l.comuni.fnFind("frazione", comune, Nothing)
                     If rowsFound.Count = 1 Then
                         r.istatComune = rowsFound(0)("istatComune")
                         r.istatProvincia = rowsFound(0)("istatProvincia")
@@ -146,7 +142,7 @@ Public Class frmImportaAziende
             If trovato Then Return r
         End If
         ' Last resort is the town name. Several matches count only if their codes agree.
-        rowsFound = CType(l.comuni, clsSourceControlList_OnlyValue).fnFind("comune", comune, Nothing)
+        rowsFound = l.comuni.fnFind("comune", comune, Nothing)
         If rowsFound.Count = 1 Then
             r.istatComune = rowsFound(0)("istatComune")
             r.istatProvincia = rowsFound(0)("istatProvincia")
@@ -179,8 +175,7 @@ Public Class frmImportaAziende
 
     Private Sub btnImporta_Click(sender As System.Object, e As System.EventArgs) Handles btnImporta.Click
         If ofd.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            Dim file = ofd.FileName
-            fnCaricaClienti(file)
+            fnCaricaClienti(ofd.FileName)
         End If
     End Sub
 End Class

@@ -4,7 +4,7 @@ Public Class frmVComuni
     Inherits frmModelloVista
     Private WithEvents dgv As nsControls.clsGriglia
     Protected Overrides Sub fnInitialize()
-        dgv = ui.BUILDUP(Of nsControls.ndGriglia)(dgvControl).p
+        dgv = ui.BuildUp(Of nsControls.ndGriglia)(dgvControl).p
 
         'Necessario per la registrazione della form nel contenitore e 
         'per le impostazioni della griglia

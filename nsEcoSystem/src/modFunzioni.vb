@@ -9,8 +9,6 @@ Public Module modFunzioni
     ''' is empty or Nothing. Example: "Via A", "3", "00100", "X", "Y" gives "Via A, 3 00100 X (Y)".
     ''' </summary>
     Public Function calcolaIndirizzo(ByVal ind As String, ByVal nCivico As String, ByVal cap As String, ByVal comune As String, ByVal provincia As String) As String
-        calcolaIndirizzo = ""
-
         calcolaIndirizzo = ind
         If Not nCivico = "" Then calcolaIndirizzo += ", " & nCivico
         calcolaIndirizzo += " " & cap & " " & comune & " (" & provincia & ")"

@@ -183,7 +183,7 @@ End Class
 ''' </summary>
 Public MustInherit Class Record
     Protected r As New RecordGenerico
-    Public Sub New(Optional ByVal Separatore As String = ";", Optional ByVal Terminatore As String = Chr(13) & Chr(10))
+    Public Sub New(Optional ByVal Separatore As String = ";", Optional ByVal Terminatore As String = vbCrLf)
         r.Separatore = Separatore
         r.Terminatore = Terminatore
     End Sub

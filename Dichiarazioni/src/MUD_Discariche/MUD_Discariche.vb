@@ -7,7 +7,7 @@ Namespace MUD_Discariche
 ''' </summary>
 Public Module Costanti
     Public Const Separatore = ";"
-    Public Const Terminatore = Chr(13) & Chr(10)
+    Public Const Terminatore = vbCrLf
 End Module
 
 ''' <summary>
