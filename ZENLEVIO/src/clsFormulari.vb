@@ -49,7 +49,7 @@ Public Class clsFormulari
             dati.record("dataRegistrazione") = Now.Date
             dati.record("scaricatoCompletamente") = 0
             dati.record("stringaCarico") = ""
-            If dati.record("tiporecord") = 1 Then
+            If dati.record("tipoRecord") = 1 Then
                 '*****************************************************
                 'scarico di rifiuti da terzo
                 '*****************************************************

@@ -3,9 +3,7 @@ Public Class clsUserInfo
 
     Public Overrides Sub ndCaricaDr()
         ' Reads the _users row whose id matches this user and keeps it as the current row.
-        Dim dr As DataRow = nsClient.modAvvio.db.fnExeDR("select * from _users where id=" & id)
-
-        Me.dr = dr
+        Me.dr = nsClient.modAvvio.db.fnExeDR("select * from _users where id=" & id)
     End Sub
 
 End Class
